@@ -154,6 +154,10 @@ Public Class frmMain
 
         ' Aufräumen und Programm beenden
         nicIcon.Dispose()
+        ' Under Mono a dialog left undisposed (MessageBox's own form among them) removes itself
+        ' from this form in its finalizer at exit, after GDI+ has shut down; the layout that
+        ' follows would crash with exit code 255 while this form still holds its controls.
+        Me.Dispose()
         ' The process exit code is 0 only after SendCompleted has run and 1 in every other case,
         ' including cancel and a failure before sending. Batch callers can test it.
         System.Environment.Exit(myErrorLevel)

@@ -5,8 +5,8 @@ Module modMain
 
     Public AppName As String = My.Application.Info.Title
     Public AppVersion As String = My.Application.Info.Version.ToString
-    Public AppInfo As String = "www.printvendor.example"
-    Public IconsInfo As String = "www.visualpharm.com"
+    Public AppInfo As String = "http://www.printvendor.example"
+    Public IconsInfo As String = "http://www.visualpharm.com"
 
     Public RegSubKeyName_PDFCreator As String = "Software\PDFCreator\Program"
     Public RegValueName_Language As String = "Language"
