@@ -19,15 +19,15 @@ Public Class WshShell
 End Class
 
 Public Class WshShortcut
-    Public ReadOnly Property FullName As String
+    Private ReadOnly myPathLink As String
     Public Property TargetPath As String = ""
     Public Property IconLocation As String = ""
 
     Public Sub New(ByVal PathLink As String)
-        FullName = PathLink
+        myPathLink = PathLink
     End Sub
 
     Public Sub Save()
-        File.WriteAllLines(FullName, {"TargetPath=" & TargetPath, "IconLocation=" & IconLocation})
+        File.WriteAllLines(myPathLink, {"TargetPath=" & TargetPath, "IconLocation=" & IconLocation})
     End Sub
 End Class
