@@ -219,4 +219,12 @@ Public Class WebPrintTests
         Assert.Equal(1, WebPrint.ExitCode)
         Assert.DoesNotContain(myDocument, SavedSettings())
     End Sub
+
+    <Fact>
+    Public Sub A_send_that_fails_shows_the_message_and_Cancel_then_exits_1_and_saves_no_MRU_list()
+        ' Nothing listens on port 1 of 127.0.0.1. Enter closes the message, then a click cancels.
+        Dim WebPrint As Process = RunWebPrint(1, "absender@example.org", {"sleep 3 key Return", "sleep 2 search --name ^Abbrechen$ mousemove --window %1 9 9 click 1"}, "/b", "/r:bob@example.org", myDocument)
+        Assert.Equal(1, WebPrint.ExitCode)
+        Assert.DoesNotContain(myDocument, SavedSettings())
+    End Sub
 End Class

@@ -108,11 +108,11 @@ Public Class frmMain
         mySendingMail = True
         ControlStatus()
 
+        Dim myMailMessage As New MailMessage
         Try
             ' Mail vorbereiten
             Dim myDocument As String = cmbDocument.Text
             Dim myRecipient As String = cmbRecipient.Text
-            Dim myMailMessage As New MailMessage
             With myMailMessage
                 .To.Add(myRecipient)
                 .From = New MailAddress(My.Settings.SenderAddress)
@@ -125,11 +125,12 @@ Public Class frmMain
             With myMailServer
                 .Port = CType(My.Settings.Port, Integer)
                 .Credentials = New System.Net.NetworkCredential(My.Settings.Username, My.Settings.Password)
-                ' SendAsync returns at once. The form is closed later in SendCompleted.
-                .SendAsync(myMailMessage, Me) ' Done raised by myMailServer_SendCompleted
+                ' SendAsync returns at once. The form is closed later in SendCompleted, once the mail is sent.
+                .SendAsync(myMailMessage, myMailMessage) ' Done raised by myMailServer_SendCompleted
             End With
         Catch ex As Exception
             ' Warnung anzeigen
+            myMailMessage.Dispose()
             mySendingMail = False
             ControlStatus()
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -158,8 +159,8 @@ Public Class frmMain
         ' from this form in its finalizer at exit, after GDI+ has shut down; the layout that
         ' follows would crash with exit code 255 while this form still holds its controls.
         Me.Dispose()
-        ' The process exit code is 0 only after SendCompleted has run and 1 in every other case,
-        ' including cancel and a failure before sending. Batch callers can test it.
+        ' The process exit code is 0 only after SendCompleted has reported a sent mail and 1 in every
+        ' other case, including cancel and a failed send. Batch callers can test it.
         System.Environment.Exit(myErrorLevel)
     End Sub
 
@@ -190,6 +191,15 @@ Public Class frmMain
     End Sub
 
     Private Sub myMailServer_SendCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles myMailServer.SendCompleted
+        If e.Error IsNot Nothing Then
+            ' Warnung anzeigen, the inputs are enabled again for another try
+            CType(e.UserState, MailMessage).Dispose()
+            mySendingMail = False
+            ControlStatus()
+            MessageBox.Show(e.Error.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+
         ' After sending, only the tray balloon remains visible.
         Me.Hide()
 

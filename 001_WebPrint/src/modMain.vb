@@ -94,6 +94,7 @@ Module modMain
             Catch ex As Exception
                 System.Diagnostics.Debug.WriteLine(ex.Message)
             End Try
+            RegKey.Close()
         Else
             Ergebnis = DefaultValue
         End If
@@ -126,6 +127,7 @@ Module modMain
         Catch ex As Exception
             System.Diagnostics.Debug.WriteLine(ex.Message)
         End Try
+        RegKey.Close()
         Return Ergebnis
     End Function
 
