@@ -212,18 +212,15 @@ Public Class WebPrintTests
         Assert.Contains("<value>bob@example.org</value>", SavedSettings())
     End Sub
 
-    <Fact>
-    Public Sub Cancel_after_a_failure_exits_1_and_saves_no_MRU_list()
-        ' A sender with no @ fails the send at once: Enter closes the message, then Esc cancels.
-        Dim WebPrint As Process = RunWebPrint(25, "kein-Absender", {"sleep 2 key Return", "sleep 2 key Escape"}, "/b", "/r:bob@example.org", myDocument)
-        Assert.Equal(1, WebPrint.ExitCode)
-        Assert.DoesNotContain(myDocument, SavedSettings())
-    End Sub
-
-    <Fact>
-    Public Sub A_send_that_fails_shows_the_message_and_Cancel_then_exits_1_and_saves_no_MRU_list()
-        ' Nothing listens on port 1 of 127.0.0.1. Enter closes the message, then a click cancels.
-        Dim WebPrint As Process = RunWebPrint(1, "absender@example.org", {"sleep 3 key Return", "sleep 2 search --name ^Abbrechen$ mousemove --window %1 9 9 click 1"}, "/b", "/r:bob@example.org", myDocument)
+    ''' <summary>
+    ''' A sender with no @ fails before sending, and nothing listening on port 1 of 127.0.0.1 fails
+    ''' the send itself. Enter closes the message, then Cancel ends the program.
+    ''' </summary>
+    <Theory>
+    <InlineData(25, "kein-Absender", "key Escape")>
+    <InlineData(1, "absender@example.org", "search --name ^Abbrechen$ mousemove --window %1 9 9 click 1")>
+    Public Sub Cancel_after_a_failure_exits_1_and_saves_no_MRU_list(ByVal Port As Integer, ByVal Sender As String, ByVal Cancel As String)
+        Dim WebPrint As Process = RunWebPrint(Port, Sender, {"sleep 3 key Return", "sleep 2 " & Cancel}, "/b", "/r:bob@example.org", myDocument)
         Assert.Equal(1, WebPrint.ExitCode)
         Assert.DoesNotContain(myDocument, SavedSettings())
     End Sub
