@@ -18,9 +18,8 @@ Public Class frmMain
         ' Titel anpassen
         With Me
             .Text = AppName
-            Dim ni As NotifyIcon = .nicIcon
-            ni.Text = AppName
-            ni.Visible = True
+            .nicIcon.Text = AppName
+            .nicIcon.Visible = True
         End With
 
         ' Dokumenten- und Empfängerliste anlegen
@@ -73,7 +72,7 @@ Public Class frmMain
         ControlStatus()
     End Sub
 
-    Private Sub btnFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDocument.Click
+    Private Sub btnDocument_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDocument.Click
         Dim myUserDialog As New OpenFileDialog
         With myUserDialog
             .Filter = "Alle Dateien (*.*)|*.*"
